@@ -73,6 +73,8 @@ Public Class ExpiryItemTests
         Assert.Contains("<option value=""C"">Combined</option>", page)
         Assert.Contains("<option value=""R"">Current Store</option>", page)
         Assert.Contains("value=""Show [Alt+H]""", page)
+        ' Show posts back in full, since UpdatePanel2 starts hidden.
+        Assert.Contains("['ctl00$DoctorContentPlaceHolder$btnShow']", page)
     End Sub
 
     <Fact>
