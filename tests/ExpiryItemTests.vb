@@ -79,10 +79,9 @@ Public Class ExpiryItemTests
 
     <Fact>
     Public Sub AllStoresListsEachStoresRowsUpToTheDays()
-        Assert.Equal({"|Tab|Expiry Test Item A|XT2|" & Expiry(10) & "|6.00|CASH|3.00|18.00|",
-            "Current Store|Tab|Expiry Test Item A|XT1|" & Expiry(-5) & "|10.00|CASH|2.50|25.00|Test Shelf",
-            "Current Store|Tab|Expiry Test Item A|XT2|" & Expiry(10) & "|4.00|CASH|3.00|12.00|Test Shelf"}.
-            Select(Function(row) If(row.StartsWith("|"), "Other Store" & row, row)).OrderBy(Function(row) row, StringComparer.Ordinal),
+        Assert.Equal({"Current Store|Tab|Expiry Test Item A|XT1|" & Expiry(-5) & "|10.00|CASH|2.50|25.00|Test Shelf",
+            "Current Store|Tab|Expiry Test Item A|XT2|" & Expiry(10) & "|4.00|CASH|3.00|12.00|Test Shelf",
+            "Other Store|Tab|Expiry Test Item A|XT2|" & Expiry(10) & "|6.00|CASH|3.00|18.00|"},
             TestRows(Me.Show("30", "A")))
     End Sub
 
