@@ -88,8 +88,9 @@ Public Class ExpiryItemTests
     <Fact>
     Public Sub CurrentStoreListsOnlyTheStoreOfThisInstallation()
         Dim page As String = Me.Show("30", "R")
-        Assert.Equal(2, TestRows(page).Count)
-        Assert.All(TestRows(page), Sub(row) Assert.Contains("Test Shelf", row))
+        Dim rows As List(Of String) = TestRows(page)
+        Assert.Equal(2, rows.Count)
+        Assert.All(rows, Sub(row) Assert.Contains("Test Shelf", row))
         Assert.DoesNotContain("Other Store", page)
     End Sub
 
