@@ -15,9 +15,12 @@ if [ -n "$missing" ]; then
     DEBIAN_FRONTEND=noninteractive apt-get install -y -q $missing
 fi
 
-read -r pgversion pgcluster rest < <(pg_lsclusters -h)
-pg_ctlcluster "$pgversion" "$pgcluster" start 2>/dev/null || true
-until su postgres -c "pg_isready -q"; do sleep 1; done
+read -r pgversion pgcluster pgport pgstatus rest < <(pg_lsclusters -h)
+if [[ $pgstatus != online* ]]; then
+    # A server that was killed leaves this lock behind, naming a process id that may be in use again.
+    rm -f /var/run/postgresql/.s.PGSQL.$pgport.lock
+    pg_ctlcluster "$pgversion" "$pgcluster" start
+fi
 cd /tmp
 su postgres -c "psql -tAc \"SELECT 1 FROM pg_roles WHERE rolname = 'pharmacy'\"" | grep -q 1 ||
     su postgres -c "psql -c \"CREATE ROLE pharmacy LOGIN PASSWORD 'pharmacy'\""
@@ -61,7 +64,7 @@ fi
 nginx -c "$RUN/nginx.conf" &
 NGINX=$!
 for i in $(seq 60); do
-    curl -sf -o /dev/null http://127.0.0.1:8080/PharmacyStore/ExpiryItem.aspx && break
+    curl -sf -m 10 -o /dev/null http://127.0.0.1:8080/PharmacyStore/ExpiryItem.aspx && break
     sleep 2
 done
 dotnet test tests/Tests.vbproj -nologo
