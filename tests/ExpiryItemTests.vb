@@ -3,9 +3,9 @@ Public Class ExpiryItemTests
     Implements IDisposable
 
     Private Const PageAddress As String = "http://127.0.0.1:8080/PharmacyStore/ExpiryItem.aspx"
-    Private Const ConnectionString As String = "Host=127.0.0.1;Database=pharmacy;Username=pharmacy;Password=pharmacy"
-    Private ReadOnly currentStore As String = XDocument.Load(IO.Path.Combine(AppContext.BaseDirectory, "../../../../src/web.config")).
-        Descendants("add").First(Function(setting) setting.@key = "StoreCode").@value
+    Private Shared ReadOnly webConfig As XDocument = XDocument.Load(IO.Path.Combine(AppContext.BaseDirectory, "../../../../src/web.config"))
+    Private Shared ReadOnly connectionString As String = webConfig.Descendants("add").First(Function(setting) setting.@name = "PharmacyStore").@connectionString
+    Private ReadOnly currentStore As String = webConfig.Descendants("add").First(Function(setting) setting.@key = "StoreCode").@value
 
     Public Sub New()
         Me.Execute("INSERT INTO MCC VALUES (@store, 'Current Store') ON CONFLICT DO NOTHING")
@@ -24,7 +24,7 @@ Public Class ExpiryItemTests
     End Sub
 
     Private Sub Execute(ByVal sql As String)
-        Using connection As New NpgsqlConnection(ConnectionString)
+        Using connection As New NpgsqlConnection(connectionString)
             connection.Open()
             Dim command As New NpgsqlCommand(sql, connection)
             command.Parameters.AddWithValue("store", Me.currentStore)
