@@ -5,7 +5,7 @@ Public Class ExpiryItemTests
     Private Const PageAddress As String = "http://127.0.0.1:8080/PharmacyStore/ExpiryItem.aspx"
     Private Shared ReadOnly webConfig As XDocument = XDocument.Load(IO.Path.Combine(AppContext.BaseDirectory, "../../../../src/web.config"))
     Private Shared ReadOnly connectionString As String = webConfig.Descendants("add").First(Function(setting) setting.@name = "PharmacyStore").@connectionString
-    Private ReadOnly currentStore As String = webConfig.Descendants("add").First(Function(setting) setting.@key = "StoreCode").@value
+    Private Shared ReadOnly currentStore As String = webConfig.Descendants("add").First(Function(setting) setting.@key = "StoreCode").@value
 
     Public Sub New()
         Me.Execute("INSERT INTO MCC VALUES (@store, 'Current Store') ON CONFLICT DO NOTHING")
@@ -27,7 +27,7 @@ Public Class ExpiryItemTests
         Using connection As New NpgsqlConnection(connectionString)
             connection.Open()
             Dim command As New NpgsqlCommand(sql, connection)
-            command.Parameters.AddWithValue("store", Me.currentStore)
+            command.Parameters.AddWithValue("store", currentStore)
             command.ExecuteNonQuery()
         End Using
     End Sub
